@@ -1,4 +1,3 @@
-
 ' Mono's WinForms crashes when two tests make forms at once.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
