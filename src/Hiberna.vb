@@ -98,17 +98,20 @@ Public Class Hiberna
                     MsgBox("Inicie tracking de la montura.")
                 End While
             End If
-            Telescope.SlewToCoordinates(C1.Ra, C1.Dec)
-            ' With tracking stopped the mount stays at the saved Alt/Az while the sky moves on.
-            If (Telescope.CanSetTracking) Then
-                Telescope.Tracking = False
-            Else
-                MsgBox("Pare tracking de la montura.")
-            End If
-            Telescope.Connected = False
-            Telescope = Nothing
-            Hiber.BackColor = Color.Transparent
-            Cursor.Current = Cursors.Default
+            Try
+                Telescope.SlewToCoordinates(C1.Ra, C1.Dec)
+                ' With tracking stopped the mount stays at the saved Alt/Az while the sky moves on.
+                If (Telescope.CanSetTracking) Then
+                    Telescope.Tracking = False
+                Else
+                    MsgBox("Pare tracking de la montura.")
+                End If
+            Finally
+                Telescope.Connected = False
+                Telescope = Nothing
+                Hiber.BackColor = Color.Transparent
+                Cursor.Current = Cursors.Default
+            End Try
         End If
     End Sub
 
@@ -138,9 +141,12 @@ Public Class Hiberna
             End If
             ' The sync assumes the mount has stayed at the saved Alt/Az since hibernating. Ra is
             ' worked out again for the current sidereal time.
-            Telescope.SyncToCoordinates(C1.Ra, C1.Dec)
-            Telescope.Connected = False
-            Telescope = Nothing
+            Try
+                Telescope.SyncToCoordinates(C1.Ra, C1.Dec)
+            Finally
+                Telescope.Connected = False
+                Telescope = Nothing
+            End Try
         End If
     End Sub
 
