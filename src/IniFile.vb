@@ -44,7 +44,7 @@ Public Class IniFile
     ''' </summary>
     Function ReadValue(ByVal section As String, ByVal key As String) As String
         Dim sb As New StringBuilder(255)
-        Dim i As Integer = GetPrivateProfileString(section, key, "", sb, 255, Path)
+        GetPrivateProfileString(section, key, "", sb, 255, Path)
         Return sb.ToString()
     End Function
 
