@@ -11,37 +11,37 @@ Public Class Hiberna
     ''' is about LST.
     ''' </summary>
     Function AltAz2RaDec(Alt As Double, Az As Double, Lat As Double, LST As Double) As Coordenadas
-        Dim PI_180 As Double = 57.29577951308232
+        Dim GRADOS_RADIAN As Double = 57.29577951308232
 
         Dim Coord_GEO As New Coordenadas
 
-        Dim D1 As Double = Math.Asin(Math.Sin(Lat) * Math.Sin(Alt) + Math.Cos(Lat) * Math.Cos(Az) * Math.Cos(Alt)) * PI_180
+        Dim Declinacion As Double = Math.Asin(Math.Sin(Lat) * Math.Sin(Alt) + Math.Cos(Lat) * Math.Cos(Az) * Math.Cos(Alt)) * GRADOS_RADIAN
         Dim seno As Double
         Dim Coseno As Double
         seno = Math.Sin(Az) * Math.Cos(Alt)
         Coseno = Math.Sin(Lat) * Math.Cos(Az) * Math.Cos(Alt) - Math.Cos(Lat) * Math.Sin(Alt)
         ' Atan only covers ±6 h. When Coseno is positive the result is moved 12 h into the other
-        ' half, and the sign of seno picks the direction, so D2 stays within ±18 h.
-        Dim D2 As Double = Math.Atan(seno / Coseno) * PI_180 / 15.0
+        ' half, and the sign of seno picks the direction, so AnguloHorario stays within ±18 h.
+        Dim AnguloHorario As Double = Math.Atan(seno / Coseno) * GRADOS_RADIAN / 15.0
         If (Coseno > 0.0) Then
             If (seno > 0.0) Then
-                D2 -= 12.0
+                AnguloHorario -= 12.0
             Else
-                D2 += 12.0
+                AnguloHorario += 12.0
             End If
         End If
 
-        ' With D2 within ±18 h and LST in [0, 24), one correction either way is enough.
-        Dim D3 As Double = LST - D2
-        If (D3 < 0.0) Then
-            D3 += 24.0
+        ' With AnguloHorario within ±18 h and LST in [0, 24), one correction either way is enough.
+        Dim AscensionRecta As Double = LST - AnguloHorario
+        If (AscensionRecta < 0.0) Then
+            AscensionRecta += 24.0
         End If
-        If (D3 >= 24.0) Then
-            D3 -= 24.0
+        If (AscensionRecta >= 24.0) Then
+            AscensionRecta -= 24.0
         End If
 
-        Coord_GEO.Ra = D3
-        Coord_GEO.Dec = D1
+        Coord_GEO.Ra = AscensionRecta
+        Coord_GEO.Dec = Declinacion
         Return Coord_GEO
     End Function
 
@@ -87,7 +87,7 @@ Public Class Hiberna
             ' this moment.
             Dim TSL As Double = Telescope.SiderealTime
 
-            Dim C1 As Coordenadas = AltAz2RaDec(AltitudC, AzimutC, Latitud, TSL)
+            Dim RaDec As Coordenadas = AltAz2RaDec(AltitudC, AzimutC, Latitud, TSL)
 
             ' SlewToCoordinates needs tracking on. If the mount cannot switch tracking, the
             ' message repeats until the operator turns tracking on by hand.
@@ -99,7 +99,7 @@ Public Class Hiberna
                 End While
             End If
             Try
-                Telescope.SlewToCoordinates(C1.Ra, C1.Dec)
+                Telescope.SlewToCoordinates(RaDec.Ra, RaDec.Dec)
                 ' With tracking stopped the mount stays at the saved Alt/Az while the sky moves on.
                 If (Telescope.CanSetTracking) Then
                     Telescope.Tracking = False
@@ -130,7 +130,7 @@ Public Class Hiberna
             Dim Latitud As Double = Telescope.SiteLatitude / 57.29577951308232
             Dim TSL As Double = Telescope.SiderealTime
 
-            Dim C1 As Coordenadas = AltAz2RaDec(AltitudC, AzimutC, Latitud, TSL)
+            Dim RaDec As Coordenadas = AltAz2RaDec(AltitudC, AzimutC, Latitud, TSL)
 
             If (Telescope.CanSetTracking) Then
                 If Telescope.Tracking = False Then Telescope.Tracking = True
@@ -142,7 +142,7 @@ Public Class Hiberna
             ' The sync assumes the mount has stayed at the saved Alt/Az since hibernating. Ra is
             ' worked out again for the current sidereal time.
             Try
-                Telescope.SyncToCoordinates(C1.Ra, C1.Dec)
+                Telescope.SyncToCoordinates(RaDec.Ra, RaDec.Dec)
             Finally
                 Telescope.Connected = False
                 Telescope = Nothing
